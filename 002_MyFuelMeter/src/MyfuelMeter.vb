@@ -29,7 +29,7 @@ Public Class MyfuelMeter
         End Get
         Set(value As Single)
             private_value = IIf(value >= 1, 1, IIf(value < 0, 0, value))
-            TextBox1.Text = value * 100 & "%"
+            TextBox1.Text = private_value * 100 & "%"
             ' Request re-paint!
             Me.Invalidate()
         End Set

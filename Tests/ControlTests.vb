@@ -1,0 +1,75 @@
+Imports MyButton
+Imports SpeedMeter
+
+Public Class ControlTests
+    <Fact>
+    Public Sub PushButtonIsSquareAndClicksOnlyInsideItsRedOrGreenFace()
+        Using f As New Form
+            Dim b As New myPushButton With {.Size = New Size(100, 80)}
+            Dim loads As Integer = 0, clicks As Integer = 0
+            AddHandler b.ButtonLoad, Sub() loads += 1
+            AddHandler b.ButtonClick, Sub() clicks += 1
+            f.Controls.Add(b)
+            f.Show()
+            Assert.Equal(1, loads)
+            Assert.Equal(80, b.Width)
+            Click(b, 40 + 23, 40)
+            Assert.Equal(1, clicks)
+            Click(b, 40 + 25, 40)
+            Assert.Equal(1, clicks)
+            Dim face As New Bitmap(80, 80)
+            b.DrawToBitmap(face, New Rectangle(0, 0, 80, 80))
+            Assert.True(face.GetPixel(40, 40).G > 150 AndAlso face.GetPixel(40, 40).R < 100)
+            b.StartButton = False
+            b.DrawToBitmap(face, New Rectangle(0, 0, 80, 80))
+            Assert.True(face.GetPixel(40, 40).R > 150 AndAlso face.GetPixel(40, 40).G < 100)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FuelMeterTakesPercentagesAndRefusesTextWithoutPercent()
+        Using f As New Form, m As New Messages
+            Dim g As New MyFuelMeter.MyfuelMeter
+            f.Controls.Add(g)
+            f.Show()
+            g.Value = 1.5
+            Assert.Equal(1, g.Value)
+            Assert.Equal("100%", g.TextBox1.Text)
+            g.Value = 0.45
+            Assert.Equal("45%", g.TextBox1.Text)
+            g.TextBox1.Text = "12.5%"
+            Dim e As New System.ComponentModel.CancelEventArgs
+            Raise(g.TextBox1, "OnValidating", e)
+            Assert.False(e.Cancel)
+            Raise(g.TextBox1, "OnValidated", EventArgs.Empty)
+            Assert.Equal(0.125, g.Value)
+            g.TextBox1.Text = "30"
+            Raise(g.TextBox1, "OnValidating", e)
+            Assert.True(e.Cancel)
+            Raise(g.Timer1, "OnTick", EventArgs.Empty)
+            Assert.Equal({"Input Error: Data Format Error, Please use percentage such as 12%"}, m.Seen)
+            Assert.Equal(0.125, g.Value)
+            g.TextBox1.Text = "30%"
+            Raise(g.Timer1, "OnTick", EventArgs.Empty)
+            Assert.Equal(0.3, g.Value, 5)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SpeedMeterClampsTypedSpeedAndResetsNonNumbers()
+        Using f As New Form, m As New Messages
+            Dim g As New MySpeedMeter
+            f.Controls.Add(g)
+            f.Show()
+            g.TextBox1.Text = "88.5"
+            Assert.Equal(88.5, g.Value)
+            g.TextBox1.Text = "300"
+            Assert.Equal(250, g.Value)
+            Assert.Equal("250", g.TextBox1.Text)
+            g.TextBox1.Text = "fast"
+            Assert.Equal({"Input Format Error: Input Data must be decimal number"}, m.Seen)
+            Assert.Equal("0", g.TextBox1.Text)
+            Assert.Equal(0, g.Value)
+        End Using
+    End Sub
+End Class
