@@ -73,3 +73,50 @@ Public Class ControlTests
         End Using
     End Sub
 End Class
+
+Public Class LedAndCoolantTests
+    <Fact>
+    Public Sub SevenSegLightsDigitsHexLettersAndDashAndKeepsItsText()
+        Dim led As New My7segLED.My7seg
+        led.Value = "7"
+        Assert.Equal(&H7S, led.CustomPattern)
+        led.Value = "B"
+        Assert.Equal(&H7CS, led.CustomPattern)
+        Assert.Equal("B", led.Value)
+        led.Value = "-"
+        Assert.Equal(&H40S, led.CustomPattern)
+        led.Value = ""
+        Assert.Equal(0S, led.CustomPattern)
+    End Sub
+
+    <Fact>
+    Public Sub LedArrayShowsValueRightAlignedWithItsPoint()
+        Dim row As New My7SegLEDArray.My7SegLEDArray With {.ArrayCount = 6, .DecimalShow = True}
+        row.Value = "12.5"
+        Dim digits = row.Controls.Cast(Of My7segLED.My7seg).ToList()
+        Assert.Equal({"", "", "", "1", "2", "5"}, digits.Select(Function(d) d.Value))
+        Assert.Equal({False, False, False, False, True, False}, digits.Select(Function(d) d.DecimalOn))
+        Assert.Equal("12.5", row.Value)
+    End Sub
+
+    <Fact>
+    Public Sub CoolantMeterClampsTakesTypedTextAndResetsNonNumbers()
+        Using f As New Form, m As New Messages
+            Dim g As New MyCoolantTemMeter.MyCoolantTemMeter
+            f.Controls.Add(g)
+            f.Show()
+            g.Value = -55
+            Assert.Equal(-40, g.Value)
+            Assert.Equal("-40", g.TextBox1.Text)
+            g.TextBox1.Text = "250"
+            Assert.Equal(210, g.Value)
+            g.TextBox1.Text = "hot"
+            Assert.Equal({"Input Format Error: Input Data must be decimal number"}, m.Seen)
+            Assert.Equal(0, g.Value)
+            Assert.Equal("0", g.TextBox1.Text)
+            g.InitValue = 92.5
+            Assert.Equal(92.5, g.Value)
+            Assert.Equal("92.5", g.TextBox1.Text)
+        End Using
+    End Sub
+End Class
