@@ -48,7 +48,9 @@ Public Class MyfuelMeter
         Dim bTrans As Color = backing_image.GetPixel(0, 0)
         backing_image.MakeTransparent(bTrans)
         ' All drawing below uses an 80x80 grid that is scaled to the control's full size.
-        gContainer = e.Graphics.BeginContainer(rDisplay, rGrid, GraphicsUnit.Pixel)
+        ' Scaled by ScaleTransform, since Mono's libgdiplus ignores BeginContainer's rectangles.
+        gContainer = e.Graphics.BeginContainer()
+        e.Graphics.ScaleTransform(rDisplay.Width / rGrid.Width, rDisplay.Height / rGrid.Height)
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         e.Graphics.PixelOffsetMode = Drawing2D.PixelOffsetMode.Default
         e.Graphics.DrawImage(backing_image, rGrid)

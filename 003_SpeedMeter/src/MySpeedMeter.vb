@@ -36,7 +36,9 @@ Public Class MySpeedMeter
         Dim rc As New RectangleF(0, 0, gridWidth, gridHeight)
         Dim rc2 As New RectangleF(0, 0, Me.Width, Me.Height)
         ' Maps the 8000 by 8000 grid onto the control's pixels; drawing below uses grid units.
-        Dim gstate As System.Drawing.Drawing2D.GraphicsContainer = e.Graphics.BeginContainer(rc2, rc, GraphicsUnit.Pixel)
+        ' Scaled by ScaleTransform, since Mono's libgdiplus ignores BeginContainer's rectangles.
+        Dim gstate As System.Drawing.Drawing2D.GraphicsContainer = e.Graphics.BeginContainer()
+        e.Graphics.ScaleTransform(rc2.Width / rc.Width, rc2.Height / rc.Height)
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         e.Graphics.PixelOffsetMode = Drawing2D.PixelOffsetMode.Default
 

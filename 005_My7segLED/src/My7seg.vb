@@ -127,8 +127,8 @@ Public Class My7seg
     Private Sub My7seg_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         e.Graphics.Clear(private_background)
         Dim w As Integer = gridWidth + IIf(private_decimalShow, 20, 0)
-        Dim rDisplay As New RectangleF(Me.Padding.Left, Me.Padding.Top, Me.ClientSize.Width - Me.Padding.Horizontal, Me.ClientSize.Height - Me.Padding.Vertical)
-        Dim gContainer As GraphicsContainer = e.Graphics.BeginContainer(rDisplay, New RectangleF(0, 0, w, gridHeight), GraphicsUnit.Pixel)
+        e.Graphics.TranslateTransform(Me.Padding.Left, Me.Padding.Top)
+        e.Graphics.ScaleTransform((Me.ClientSize.Width - Me.Padding.Horizontal) / w, (Me.ClientSize.Height - Me.Padding.Vertical) / gridHeight)
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         e.Graphics.MultiplyTransform(New Matrix(1, 0, -private_italic, 1, private_italic * gridHeight, 0))
 
@@ -154,6 +154,5 @@ Public Class My7seg
                 e.Graphics.FillEllipse(b, gridWidth + 10 - t / 2, gridHeight - t, t, t)
             End Using
         End If
-        e.Graphics.EndContainer(gContainer)
     End Sub
 End Class

@@ -39,7 +39,8 @@ Public Class MyCoolantTemMeter
     Private Sub MyCoolantTemMeter_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim rc As New RectangleF(0, 0, gridWidth, gridHeight)
         ' Drawing below uses the 8000 by 8000 grid, scaled to the control's pixels.
-        Dim gstate As GraphicsContainer = e.Graphics.BeginContainer(New RectangleF(0, 0, Me.Width, Me.Height), rc, GraphicsUnit.Pixel)
+        Dim gstate As GraphicsContainer = e.Graphics.BeginContainer()
+        e.Graphics.ScaleTransform(Me.Width / gridWidth, Me.Height / gridHeight)
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         Dim img As New Bitmap(System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("MyCoolantTemMeter.Coolant_face.bmp"))
         ' The top-left pixel's colour is treated as background.
