@@ -8,6 +8,9 @@ Imports System.Threading
 ''' own thread.
 ''' </summary>
 Friend Module Program
+    ' Start.Main's thread in this application domain.
+    Private running As Thread
+
     ''' <summary>Runs body in a new application domain; a failure there fails the test.</summary>
     Sub Isolated(body As CrossAppDomainDelegate)
         Dim domain As AppDomain = AppDomain.CreateDomain("PCtool", Nothing, AppDomain.CurrentDomain.SetupInformation)
@@ -26,6 +29,15 @@ Friend Module Program
             CType(AppDomain.CurrentDomain.GetData("body"), CrossAppDomainDelegate)()
         Catch ex As Exception
             AppDomain.CurrentDomain.SetData("failure", ex.ToString())
+            ' A failed body leaves the program running: its windows are closed as a user would, so
+            ' that it saves into this test's folder and ends before the next test starts.
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                Try
+                    Act(f, Sub() f.Close())
+                Catch
+                End Try
+            Next
+            running?.Join(10000)
         End Try
     End Sub
 
@@ -36,10 +48,10 @@ Friend Module Program
         If settings Is Nothing Then settings = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt"))
         File.WriteAllLines(Path.Combine(folder, "Default.txt"), settings)
         Directory.SetCurrentDirectory(folder)
-        Dim main As New Thread(AddressOf PCtool.Start.Main)
-        main.SetApartmentState(ApartmentState.STA)
-        main.Start()
-        Return main
+        running = New Thread(AddressOf PCtool.Start.Main)
+        running.SetApartmentState(ApartmentState.STA)
+        running.Start()
+        Return running
     End Function
 
     ''' <summary>Waits up to 10 s for what a check returns to be something, and returns it.</summary>
@@ -58,6 +70,17 @@ Friend Module Program
         Return WaitFor(Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.IsHandleCreated))
     End Function
 
+    ''' <summary>Picks the port of that index in the start window and presses Connect.</summary>
+    Function Connect(index As Integer) As PCtool.frmStart
+        Dim win = Window(Of PCtool.frmStart)()
+        WaitFor(Function() win.lblHint.Text <> "")
+        Act(win, Sub()
+                     win.cmbCOM.SelectedIndex = index
+                     win.btnConnect.PerformClick()
+                 End Sub)
+        Return win
+    End Function
+
     ''' <summary>Does what a user does to a window, on the window's thread.</summary>
     Sub Act(w As Form, action As Action)
         w.Invoke(action)
@@ -74,3 +97,57 @@ Friend Module Program
         Return text
     End Function
 End Module
+
+''' <summary>
+''' The virtual null-modem cable (socat) between COM1 in the current folder and SIM1, with the
+''' stand-in simulator on SIM1 when it is given its arguments. Dispose stops both.
+''' </summary>
+Friend Class Line
+    Implements IDisposable
+    ReadOnly socat As Process
+    Dim simulator As Process
+    ReadOnly printed As New List(Of String)
+
+    Sub New(ParamArray simulatorArgs As String())
+        socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM1 pty,raw,echo=0,link=SIM1") With {.UseShellExecute = False})
+        WaitFor(Function() File.Exists("COM1") AndAlso File.Exists("SIM1"))
+        If simulatorArgs.Length = 0 Then Return
+        simulator = Process.Start(New ProcessStartInfo("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Simulator.exe") & " SIM1 " & String.Join(" ", simulatorArgs)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler simulator.OutputDataReceived, Sub(sender, e)
+                                                      SyncLock printed
+                                                          printed.Add(e.Data)
+                                                      End SyncLock
+                                                  End Sub
+        simulator.BeginOutputReadLine()
+        WaitFor(Function() Output().Any(Function(l) l.StartsWith("Simulator on")))
+    End Sub
+
+    ''' <summary>What the simulator has printed so far.</summary>
+    Function Output() As String()
+        SyncLock printed
+            Return printed.ToArray()
+        End SyncLock
+    End Function
+
+    ''' <summary>The bytes of the frames that the simulator has printed.</summary>
+    Function Frames() As Byte()()
+        Return Output().Where(Function(l) l IsNot Nothing AndAlso l.StartsWith("Frame ")).Select(Function(l) l.Substring(6).Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()).ToArray()
+    End Function
+
+    ''' <summary>Stops the simulator and writes bytes onto the line in its place.</summary>
+    Sub WriteInstead(data As Byte())
+        If Not simulator.HasExited Then
+            simulator.Kill()
+            simulator.WaitForExit()
+        End If
+        Using device As New FileStream("SIM1", FileMode.Open, FileAccess.Write)
+            device.Write(data, 0, data.Length)
+        End Using
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        For Each p In {simulator, socat}
+            If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+        Next
+    End Sub
+End Class

@@ -6,7 +6,8 @@ Imports System.IO.Ports
 ''' 52-byte frame it gets and answers every good one with a 26-byte trip data frame, counted from
 ''' the frames themselves.
 ''' Usage: Simulator PORT [PGN1 width] [PGN2 width] [total fuel L] [engine hours h] [revolutions]
-''' [total distance km]; the widths are 0, 1, 2 or 4 and the totals are where the counts start.
+''' [total distance km] [fault count]; the widths are 0, 1, 2 or 4, and the totals and the fault
+''' count are where the counts start.
 ''' </summary>
 Module Simulator
     ' Seconds between two frames of the PC tool.
@@ -17,7 +18,7 @@ Module Simulator
         Dim port As New SerialPort(args(0), 9600, Parity.None, 8, StopBits.One)
         Dim tripFuel As Double = 0, totalFuel As Double = number(3), hours As Double = number(4)
         Dim revolutions As Double = number(5), tripDistance As Double = 0, totalDistance As Double = number(6)
-        Dim faults As Byte = 0
+        Dim faults As Byte = number(7)
         port.Open()
         Console.WriteLine("Simulator on " & args(0) & ", waiting for the handshake")
 
