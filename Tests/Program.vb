@@ -41,11 +41,16 @@ Friend Module Program
         End Try
     End Sub
 
+    ''' <summary>The lines of the Default.txt that ships with PCtool.</summary>
+    Function Shipped() As String()
+        Return File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt"))
+    End Function
+
     ''' <summary>Starts Start.Main in a new folder holding the given Default.txt lines (the shipped file if none).</summary>
     Function Launch(Optional settings As String() = Nothing) As Thread
         Dim folder = Path.Combine(Path.GetTempPath(), "pctool-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        If settings Is Nothing Then settings = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt"))
+        If settings Is Nothing Then settings = Shipped()
         File.WriteAllLines(Path.Combine(folder, "Default.txt"), settings)
         Directory.SetCurrentDirectory(folder)
         running = New Thread(AddressOf PCtool.Start.Main)
@@ -88,10 +93,10 @@ Friend Module Program
 
     ''' <summary>Waits for a message box, reads "title: text" off it and closes it.</summary>
     Function Answer() As String
-        Dim box = WaitFor(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated))
+        Dim box = WaitFor(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Message(f) IsNot Nothing AndAlso f.IsHandleCreated))
         Dim text As String = Nothing
         Act(box, Sub()
-                     text = box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box))
+                     text = Message(box)
                      box.Close()
                  End Sub)
         Return text
@@ -100,18 +105,17 @@ End Module
 
 ''' <summary>
 ''' The virtual null-modem cable (socat) between COM1 in the current folder and SIM1, with the
-''' stand-in simulator on SIM1 when it is given its arguments. Dispose stops both.
+''' stand-in simulator on SIM1 started with the given arguments. Dispose stops both.
 ''' </summary>
 Friend Class Line
     Implements IDisposable
     ReadOnly socat As Process
-    Dim simulator As Process
+    ReadOnly simulator As Process
     ReadOnly printed As New List(Of String)
 
     Sub New(ParamArray simulatorArgs As String())
         socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM1 pty,raw,echo=0,link=SIM1") With {.UseShellExecute = False})
         WaitFor(Function() File.Exists("COM1") AndAlso File.Exists("SIM1"))
-        If simulatorArgs.Length = 0 Then Return
         simulator = Process.Start(New ProcessStartInfo("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Simulator.exe") & " SIM1 " & String.Join(" ", simulatorArgs)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler simulator.OutputDataReceived, Sub(sender, e)
                                                       SyncLock printed
@@ -147,7 +151,7 @@ Friend Class Line
 
     Sub Dispose() Implements IDisposable.Dispose
         For Each p In {simulator, socat}
-            If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+            If Not p.HasExited Then p.Kill()
         Next
     End Sub
 End Class

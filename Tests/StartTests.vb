@@ -8,7 +8,7 @@ Public Class StartTests
     End Sub
 
     Private Shared Sub StartAndExit()
-        Dim lines = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt"))
+        Dim lines = Shipped()
         lines(0) = "3 //COM POrt: 1 is first one"
         Dim main = Launch(lines)
         Dim win = Window(Of frmStart)()
@@ -44,7 +44,7 @@ End Class
 
 Public Class MonitorTests
     Private Shared Function Shown(pgn1 As Byte, pgn2 As Byte, ParamArray changes As String()) As RealTimeData
-        Dim lines = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt"))
+        Dim lines = Shipped()
         For i As Integer = 0 To 28
             Start.DefaultData(i) = lines(i + 1)
         Next

@@ -3,18 +3,15 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' What the tests need to drive the controls as a user would: pumping the message queue, calling
-''' the protected On... methods that mouse and focus events go through, and answering the message
-''' boxes that the code opens.
+''' What the tests need to drive the controls as a user would: calling the protected On... methods
+''' that mouse and focus events go through, and reading the message boxes that the code opens.
 ''' </summary>
 Friend Module Ui
-    Sub Pump(ms As Integer)
-        Dim until As Date = Now.AddMilliseconds(ms)
-        While Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        End While
-    End Sub
+    ''' <summary>"title: text" of a message box, or Nothing for another window.</summary>
+    Function Message(f As Form) As String
+        If f.GetType().Name <> "MessageBoxForm" Then Return Nothing
+        Return f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+    End Function
 
     Sub Raise(target As Object, method As String, e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
@@ -37,8 +34,8 @@ Friend Class Messages
     Sub New()
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If f.GetType().Name = "MessageBoxForm" Then
-                                           Seen.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                                       If Message(f) IsNot Nothing Then
+                                           Seen.Add(Message(f))
                                            f.Close()
                                        End If
                                    Next

@@ -29,6 +29,7 @@ Public Class My7SegLEDArray
                 digits.Add(New My7seg)
             Next
             Me.Controls.AddRange(digits.ToArray())
+            My7SegLEDArray_Resize(Me, EventArgs.Empty)
             ShowDigits()
         End Set
     End Property
@@ -140,7 +141,6 @@ Public Class My7SegLEDArray
                 .DecimalOn = k >= 0 AndAlso points(k)
             End With
         Next
-        My7SegLEDArray_Resize(Me, EventArgs.Empty)
     End Sub
 
     Private Sub My7SegLEDArray_Resize(sender As Object, e As EventArgs) Handles Me.Resize
