@@ -97,6 +97,8 @@ Public Class LedAndCoolantTests
         Assert.Equal({"", "", "", "1", "2", "5"}, digits.Select(Function(d) d.Value))
         Assert.Equal({False, False, False, False, True, False}, digits.Select(Function(d) d.DecimalOn))
         Assert.Equal("12.5", row.Value)
+        row.Scale(New SizeF(1.25F, 1.25F))
+        Assert.All(digits, Sub(d) Assert.True(row.ClientRectangle.Contains(d.Bounds), d.Bounds.ToString()))
     End Sub
 
     <Fact>

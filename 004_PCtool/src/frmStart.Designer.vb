@@ -27,6 +27,7 @@ Partial Class frmStart
         '
         'cmbCOM
         '
+        Me.cmbCOM.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbCOM.Items.AddRange(New Object() {"COM1", "COM2", "COM3", "COM4", "COM5", "COM6", "COM7", "COM8", "COM9", "COM10", "COM11", "COM12", "COM13", "COM14", "COM15", "COM16"})
         Me.cmbCOM.Location = New System.Drawing.Point(24, 56)
         Me.cmbCOM.Name = "cmbCOM"

@@ -8,7 +8,7 @@ Public Class frmStart
     Public myExit As Boolean = False
 
     Private Sub btnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
-        ' The item chosen, or a port name typed into the box.
+        ' The item chosen from the list.
         myPortNo = Trim(cmbCOM.Text)
         COMportSelected = True
     End Sub

@@ -29,7 +29,7 @@ Public Class My7SegLEDArray
                 digits.Add(New My7seg)
             Next
             Me.Controls.AddRange(digits.ToArray())
-            My7SegLEDArray_Resize(Me, EventArgs.Empty)
+            My7SegLEDArray_Layout(Me, EventArgs.Empty)
             ShowDigits()
         End Set
     End Property
@@ -143,7 +143,7 @@ Public Class My7SegLEDArray
         Next
     End Sub
 
-    Private Sub My7SegLEDArray_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub My7SegLEDArray_Layout(sender As Object, e As EventArgs) Handles Me.Layout
         For i As Integer = 0 To digits.Count - 1
             digits(i).SetBounds(i * Me.ClientSize.Width \ digits.Count, 0, Me.ClientSize.Width \ digits.Count, Me.ClientSize.Height)
         Next
