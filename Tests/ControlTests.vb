@@ -63,6 +63,9 @@ Public Class ControlTests
             f.Show()
             g.TextBox1.Text = "88.5"
             Assert.Equal(88.5, g.Value)
+            g.TextBox1.Text = "12."
+            Assert.Equal("12.", g.TextBox1.Text)
+            Assert.Equal(12, g.Value)
             g.TextBox1.Text = "300"
             Assert.Equal(250, g.Value)
             Assert.Equal("250", g.TextBox1.Text)
@@ -112,6 +115,10 @@ Public Class LedAndCoolantTests
             Assert.Equal("-40", g.TextBox1.Text)
             g.TextBox1.Text = "250"
             Assert.Equal(210, g.Value)
+            g.TextBox1.Text = "-"
+            g.TextBox1.Text = "-12."
+            Assert.Equal("-12.", g.TextBox1.Text)
+            Assert.Equal(-12, g.Value)
             g.TextBox1.Text = "hot"
             Assert.Equal({"Input Format Error: Input Data must be decimal number"}, m.Seen)
             Assert.Equal(0, g.Value)

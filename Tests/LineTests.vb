@@ -32,6 +32,27 @@ Public Class LineTests
     End Sub
 
     <Fact>
+    Public Sub NoiseBeforeTheHandshakeReplyIsDroppedAndTheNextReplyOpensTheMonitor()
+        Isolated(AddressOf NoisyHandshake)
+    End Sub
+
+    Private Shared Sub NoisyHandshake()
+        Dim main = Launch()
+        Using line As New Line()
+            Connect(0)
+            line.WriteInstead({&H55, 0, &H55})
+            Threading.Thread.Sleep(300)
+            line.WriteInstead({0, 0, 2, 0})
+            Dim monitor = Window(Of RealTimeData)()
+            Act(monitor, Sub()
+                             Assert.True(monitor.txtPGN_PC2.Visible)
+                             monitor.Close()
+                         End Sub)
+            Assert.True(main.Join(10000))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EveryFrameCarriesTheMonitorsValuesScaledWithItsChecksum()
         Isolated(AddressOf Sending)
     End Sub
@@ -105,19 +126,33 @@ Public Class LineTests
         Isolated(AddressOf Dtc)
     End Sub
 
+    <Fact>
+    Public Sub AFaultCountAboveNineShownInHexGoesOutAsItsValueWhenDtcIsOn()
+        Isolated(AddressOf DtcHex)
+    End Sub
+
     Private Shared Sub Dtc()
+        DtcFrom("1", "1", 2, "2")
+    End Sub
+
+    Private Shared Sub DtcHex()
+        DtcFrom("12", "c", 12, "c")
+    End Sub
+
+    ''' <summary>The simulator counts from count, which the LED shows; then DTC is checked and the button pressed.</summary>
+    Private Shared Sub DtcFrom(count As String, shown As String, sent As Byte, afterClick As String)
         Dim main = Launch()
-        Using line As New Line("0", "0", "0", "0", "0", "0", "1")
+        Using line As New Line("0", "0", "0", "0", "0", "0", count)
             Dim monitor = Connected(line)
-            WaitFor(Function() monitor.ledFaultQty.Value = "1")
+            WaitFor(Function() monitor.ledFaultQty.Value = shown)
             Assert.Equal(&HFF, line.Frames().Last()(10))
             Act(monitor, Sub()
                              monitor.chkDTC.Checked = True
                              Click(monitor.MyPushButton1, 41, 41)
                          End Sub)
-            WaitFor(Function() line.Frames().Last()(10) = 2)
+            WaitFor(Function() line.Frames().Last()(10) = sent)
             Threading.Thread.Sleep(1000)
-            Assert.Equal("2", monitor.ledFaultQty.Value)
+            Assert.Equal(afterClick, monitor.ledFaultQty.Value)
             Act(monitor, Sub() monitor.Close())
             Assert.True(main.Join(10000))
         End Using

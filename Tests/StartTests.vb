@@ -88,6 +88,11 @@ Public Class MonitorTests
             monitor.txtAPPos1.Text = "lots"
             Assert.Equal("0", monitor.txtAPPos1.Text)
             Assert.Equal("0  //Accelerator Pedal Position 1: x%, 23 means 23%", Start.DefaultData(6))
+            For Each box In {monitor.txtActualEngPercTorq, monitor.txtFuelTem, monitor.txtEngineOilTem, monitor.txtAmbientAirTem, monitor.txtAirInletTem, monitor.txtLatitude, monitor.txtLongitude, monitor.txtHeightGPS}
+                box.Text = "-"
+                Assert.Equal("-", box.Text)
+            Next
+            Assert.Equal("35 //Actual engine-percent torque: x %, 23 means 23%", Start.DefaultData(8))
             monitor.txtActualEngPercTorq.Text = "-125"
             Assert.Equal("-125 //Actual engine-percent torque: x %, 23 means 23%", Start.DefaultData(8))
             Assert.Equal({"Data input is wrong: Input Data error, data range is 0% to 100%", "PCtool: Input Data must be decimal number"}, m.Seen)

@@ -50,6 +50,8 @@ Public Class myPushButton
             Dim s1 As Size = New Size(CInt(0.7 * Me.ClientRectangle.Width), CInt(0.7 * Me.ClientRectangle.Height))
             Dim r1 As New System.Drawing.Rectangle(p1, s1)
             g2.DrawEllipse(b1, r1)
+            b1.Dispose()
+            g2.Dispose()
         End If
     End Sub
 
@@ -73,6 +75,9 @@ Public Class myPushButton
             ' Redrawing the image covers the ring. A release outside the face leaves the ring
             ' showing.
             g2.DrawImage(myBitmap, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
+            myBitmap.Dispose()
+            myStream.Dispose()
+            g2.Dispose()
         End If
 
     End Sub
@@ -93,6 +98,8 @@ Public Class myPushButton
         Dim c1 As Color = myBitmap.GetPixel(0, 0)
         myBitmap.MakeTransparent(c1)
         g.DrawImage(myBitmap, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
+        myBitmap.Dispose()
+        myStream.Dispose()
     End Sub
 
 End Class

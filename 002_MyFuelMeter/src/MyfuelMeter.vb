@@ -72,6 +72,12 @@ Public Class MyfuelMeter
         e.Graphics.RotateTransform(((private_value - 0.5) * 62.0 / 0.5))
         e.Graphics.FillRegion(brush_red, myRegion)
         e.Graphics.EndContainer(gContainer)
+        backing_image.Dispose()
+        st.Dispose()
+        brush_red.Dispose()
+        pen_red.Dispose()
+        gpath.Dispose()
+        myRegion.Dispose()
         TextBox1.Location = New Point(Me.Width / 2 - TextBox1.Width / 2, Me.Height - TextBox1.Height - (Me.Height * 0.18))
     End Sub
 

@@ -23,10 +23,12 @@ Public Class MySpeedMeter
             Return private_value
         End Get
         Set(value As Single)
-            ' Clamps to 0–250; writing back to TextBox1 re-raises TextChanged with the clamped
-            ' value.
+            ' Clamps to 0–250. TextBox1 is rewritten, re-raising TextChanged with the clamped
+            ' value, only when its text does not already read as that value, so a speed being
+            ' typed, such as "12.", keeps its point and caret.
             Me.private_value = IIf(value >= 250, 250, IIf(value < 0, 0, value))
-            Me.TextBox1.Text = Me.private_value
+            Dim shown As Single
+            If Not (Single.TryParse(Me.TextBox1.Text, shown) AndAlso shown = Me.private_value) Then Me.TextBox1.Text = Me.private_value
             Me.Invalidate()
         End Set
     End Property
@@ -76,6 +78,12 @@ Public Class MySpeedMeter
         e.Graphics.RotateTransform((Me.private_value - 125) * 120 / 125)
         e.Graphics.FillRegion(blue_brush, pointer_region)
         e.Graphics.EndContainer(gstate)
+        img.Dispose()
+        myStream.Dispose()
+        blue_brush.Dispose()
+        pointer_path.Dispose()
+        pointer_region.Dispose()
+        p.Dispose()
 
         ' Centred horizontally, bottom edge 18% of the height above the control's bottom.
         Me.TextBox1.Location = New Point(Me.Width / 2 - Me.TextBox1.Width / 2, Me.Height - Me.TextBox1.Height - Me.Height * 0.18)

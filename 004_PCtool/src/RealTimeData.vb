@@ -40,12 +40,12 @@ Public Class RealTimeData
     End Sub
 
     ''' <summary>
-    ''' The fault count rises by one per press, only while chkDTC is checked, and stops at 3. CByte
-    ''' needs ledFaultQty.Value to be a whole number from 0 to 255.
+    ''' The fault count rises by one per press, only while chkDTC is checked, and stops at 3.
+    ''' ledFaultQty.Value holds the count as hex text, as the simulator's count is shown.
     ''' </summary>
     Private Sub MyPushButton1_ButtonClick(sender As Object, e As MouseEventArgs) Handles MyPushButton1.ButtonClick
         If chkDTC.Checked Then
-            If CByte(ledFaultQty.Value) < 3 Then
+            If Convert.ToByte(ledFaultQty.Value, 16) < 3 Then
                 ' The new count is written back to the LED as text. DefaultData(5) is updated only
                 ' on ledFaultQty LostFocus or when the form closes.
                 ledFaultQty.Value = CStr(CByte(ledFaultQty.Value) + 1)
@@ -140,6 +140,8 @@ Public Class RealTimeData
 
     Private Sub txtActualEngPercTorq_TextChanged(sender As Object, e As EventArgs) Handles txtActualEngPercTorq.TextChanged
         If Not LoadDone Then Exit Sub
+        ' A lone "-" is a negative number still being typed: it is neither refused nor stored.
+        If txtActualEngPercTorq.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtActualEngPercTorq.Text)
@@ -346,6 +348,7 @@ Public Class RealTimeData
 
     Private Sub txtFuelTem_TextChanged(sender As Object, e As EventArgs) Handles txtFuelTem.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtFuelTem.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtFuelTem.Text)
@@ -376,6 +379,7 @@ Public Class RealTimeData
 
     Private Sub txtEngineOilTem_TextChanged(sender As Object, e As EventArgs) Handles txtEngineOilTem.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtEngineOilTem.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtEngineOilTem.Text)
@@ -432,6 +436,7 @@ Public Class RealTimeData
 
     Private Sub txtAmbientAirTem_TextChanged(sender As Object, e As EventArgs) Handles txtAmbientAirTem.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtAmbientAirTem.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtAmbientAirTem.Text)
@@ -460,6 +465,7 @@ Public Class RealTimeData
 
     Private Sub txtAirInletTem_TextChanged(sender As Object, e As EventArgs) Handles txtAirInletTem.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtAirInletTem.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtAirInletTem.Text)
@@ -517,6 +523,7 @@ Public Class RealTimeData
 
     Private Sub txtLatitude_TextChanged(sender As Object, e As EventArgs) Handles txtLatitude.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtLatitude.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtLatitude.Text)
@@ -546,6 +553,7 @@ Public Class RealTimeData
 
     Private Sub txtLongitude_TextChanged(sender As Object, e As EventArgs) Handles txtLongitude.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtLongitude.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtLongitude.Text)
@@ -603,6 +611,7 @@ Public Class RealTimeData
 
     Private Sub txtHeightGPS_TextChanged(sender As Object, e As EventArgs) Handles txtHeightGPS.TextChanged
         If Not LoadDone Then Exit Sub
+        If txtHeightGPS.Text = "-" Then Exit Sub
         Dim myvalue As Single
         Try
             myvalue = CSng(txtHeightGPS.Text)

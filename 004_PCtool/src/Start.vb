@@ -127,7 +127,7 @@ HandleExitWin:
     End Sub
 
     Public Sub MyComTimer_Tick(ByVal sender As Object, ByVal e As EventArgs)
-        ' These Static values keep the receive buffer and the count between ticks.
+        ' These Static values hold the receive buffer and its count; each tick's read counts from 0.
         Static ReadRS232Count As Integer = 0
         Static RS232RecData(300) As Byte
         Dim sendRS232Data(51) As Byte
@@ -157,14 +157,16 @@ HandleExitWin:
                     Exit Sub
                 End Try
 
+                ReadRS232Count = 0
                 While ComRS232.BytesToRead > 0
                     RS232RecData(ReadRS232Count) = ComRS232.ReadByte()
                     ReadRS232Count += 1
 
                 End While
-                ' The four 0xAE bytes are sent again every 100 ms until a read gathers exactly 4
-                ' reply bytes. Reply bytes 0 and 2 hold the simulator's extra PGN settings, and a
-                ' zero hides the matching input box on the monitor.
+                ' The four 0xAE bytes are sent again every 100 ms until one tick's read gathers
+                ' exactly 4 reply bytes; a tick that reads any other count is dropped. Reply bytes
+                ' 0 and 2 hold the simulator's extra PGN settings, and a zero hides the matching
+                ' input box on the monitor.
                 If ReadRS232Count = 4 Then
                     ' After the handshake the period becomes 500 ms, which gives the
                     ' twice-a-second data exchange.
@@ -278,9 +280,9 @@ HandleExitWin:
                 ' =====================10  ===================='
                 'Engine fault count
                 If MyMonitor.chkDTC.Checked = True Then
-                    ' When the box is checked, the fault count from the LED is sent. Otherwise
-                    ' 0xFF is sent, and the count that comes back is shown instead.
-                    sendRS232Data(10) = Convert.ToByte(MyMonitor.ledFaultQty.Value)
+                    ' When the box is checked, the fault count from the LED, hex text, is sent.
+                    ' Otherwise 0xFF is sent, and the count that comes back is shown instead.
+                    sendRS232Data(10) = Convert.ToByte(MyMonitor.ledFaultQty.Value, 16)
                 Else
                     sendRS232Data(10) = &HFFS
                 End If

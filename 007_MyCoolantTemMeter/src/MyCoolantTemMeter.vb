@@ -22,9 +22,11 @@ Public Class MyCoolantTemMeter
             Return private_value
         End Get
         Set(value As Single)
-            ' -40 to 210 is what the frame carries in one byte as Value + 40.
+            ' -40 to 210 is what the frame carries in one byte as Value + 40. The box is rewritten
+            ' only when its text does not already read as that value, so "85." keeps its point.
             Me.private_value = IIf(value >= 210, 210, IIf(value < -40, -40, value))
-            Me.TextBox1.Text = Me.private_value
+            Dim shown As Single
+            If Not (Single.TryParse(Me.TextBox1.Text, shown) AndAlso shown = Me.private_value) Then Me.TextBox1.Text = Me.private_value
             Me.Invalidate()
         End Set
     End Property
@@ -46,6 +48,7 @@ Public Class MyCoolantTemMeter
         ' The top-left pixel's colour is treated as background.
         img.MakeTransparent(img.GetPixel(0, 0))
         e.Graphics.DrawImage(img, rc)
+        img.Dispose()
 
         ' The needle pivots at the grid centre: -40 gives -120 degrees, 85 straight up, 210 +120.
         e.Graphics.TranslateTransform(4000, 4000)
@@ -60,6 +63,8 @@ Public Class MyCoolantTemMeter
         Me.Invalidate()
     End Sub
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
+        ' A lone "-" is a temperature below zero still being typed.
+        If TextBox1.Text = "-" Then Exit Sub
         Try
             Value = CSng(TextBox1.Text)
         Catch ex As Exception
