@@ -7,7 +7,7 @@
 set -e
 cd "$(dirname "$0")"
 root=$PWD
-out=$root/004_PCtool/src/bin/Debug/net48
+out=$root/PCtool/bin/Debug/net48
 [ -f "$out/PCtool.exe" ] && [ -f stubs/Simulator/bin/pty_ioctl.so ] || dotnet build PCtool.slnx
 export LD_PRELOAD=$root/stubs/Simulator/bin/pty_ioctl.so
 cd "$out"
