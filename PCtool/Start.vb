@@ -133,12 +133,10 @@ HandleExitWin:
         Dim sendRS232Data(51) As Byte
         Dim i As Integer
         Dim CheckSum As Integer
-        Dim TempLongData As UInt16
+        Dim UInt16Data As UInt16
 
 
-        Dim IntegerByte As Byte
-
-        Dim Int24Data As UInt32
+        Dim UInt32Data As UInt32
 
         Dim Temp As Single
         Select Case stage
@@ -208,27 +206,25 @@ HandleExitWin:
                 'Accelerator pedal position 1   0.4%/bit
                 Try
                     ' 0.4% per bit, capped at 250 (100%). For example, 50% becomes 125.
-                    IntegerByte = IIf(CSng(MyMonitor.txtAPPos1.Text) / 0.4 > 250, 250, CSng(MyMonitor.txtAPPos1.Text) / 0.4)
-                    sendRS232Data(1) = IntegerByte
+                    sendRS232Data(1) = IIf(CSng(MyMonitor.txtAPPos1.Text) / 0.4 > 250, 250, CSng(MyMonitor.txtAPPos1.Text) / 0.4)
                 Catch ex As Exception
                     sendRS232Data(1) = 0
                 End Try
                 ' =====================2====================
                 '.txtEPload          Engine percent load
                 Try
-                    IntegerByte = IIf(CSng(MyMonitor.txtEPload.Text) > 250, 250, CSng(MyMonitor.txtEPload.Text))
-                    sendRS232Data(2) = IntegerByte
+                    sendRS232Data(2) = IIf(CSng(MyMonitor.txtEPload.Text) > 250, 250, CSng(MyMonitor.txtEPload.Text))
                 Catch ex As Exception
                     sendRS232Data(2) = 0
                 End Try
 
                 ' =====================3 ====================
                 'Speed meter   1/256 per bit
-                TempLongData = Convert.ToUInt16(MyMonitor.MySpeedMeter1.Value * 256)
+                UInt16Data = Convert.ToUInt16(MyMonitor.MySpeedMeter1.Value * 256)
                 ' Two-byte fields are sent low byte first. For example, a speed of 60 becomes 60 *
                 ' 256 = 15360 = 0x3C00, sent as 0x00 then 0x3C.
-                sendRS232Data(3) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(4) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(3) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(4) = Convert.ToByte((UInt16Data >> 8) And 255)
                 ' =====================5  ===================='
                 'Actual Engine-Percent Torque    1% - 125%
                 Try
@@ -259,23 +255,23 @@ HandleExitWin:
                     ' catch then sends 0. For example, 1500 rpm / 0.125 = 12000, sent as 0xE0 then
                     ' 0x2E, low byte first.
                     Temp = CSng(MyMonitor.txtEngineSpeed.Text) / 0.125
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(6) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(7) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(6) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(7) = Convert.ToByte((UInt16Data >> 8) And 255)
 
                 ' =====================8  ===================='
                 'Engine Fuel Rate 0.05L/h per bit
                 Try
                     Temp = CSng(MyMonitor.txtFuelRate.Text) / 0.05
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(8) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(9) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(8) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(9) = Convert.ToByte((UInt16Data >> 8) And 255)
 
                 ' =====================10  ===================='
                 'Engine fault count
@@ -284,7 +280,7 @@ HandleExitWin:
                     ' Otherwise 0xFF is sent, and the count that comes back is shown instead.
                     sendRS232Data(10) = Convert.ToByte(MyMonitor.ledFaultQty.Value, 16)
                 Else
-                    sendRS232Data(10) = &HFFS
+                    sendRS232Data(10) = &HFF
                 End If
 
                 ' =====================11  ===================='
@@ -348,12 +344,12 @@ HandleExitWin:
                     ' Offset of +273 at 0.03125 per bit. For example, 100 C gives 373 / 0.03125 =
                     ' 11936.
                     Temp = (CSng(MyMonitor.txtEngineOilTem.Text) + 273) / 0.03125
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(17) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(18) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(17) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(18) = Convert.ToByte((UInt16Data >> 8) And 255)
 
                 ' =====================19  ===================='
                 ' Barometric pressure (kPa)    
@@ -372,12 +368,12 @@ HandleExitWin:
                 ' Ambient air temp
                 Try
                     Temp = (CSng(MyMonitor.txtAmbientAirTem.Text) + 273) / 0.03125
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(20) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(21) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(20) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(21) = Convert.ToByte((UInt16Data >> 8) And 255)
 
                 ' =====================22  ====================
                 'Engine air inlet temparature 1
@@ -394,12 +390,12 @@ HandleExitWin:
                 Try
                     ' 0.05 V per bit. For example, 24 V gives 480, sent as 0xE0 then 0x01.
                     Temp = (CSng(MyMonitor.txtVoltage.Text) + 0) / 0.05
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(23) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(24) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(23) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(24) = Convert.ToByte((UInt16Data >> 8) And 255)
 
                 ' =====================25~28  ====================
                 'Latitude   GPS  (degree)   -210 - +211.04063 
@@ -408,63 +404,63 @@ HandleExitWin:
                     ' four bytes with the low byte first. For example, 45 degrees gives 255 /
                     ' 0.0000001 = 2,550,000,000, which fits in a UInt32.
                     Temp = (CSng(MyMonitor.txtLatitude.Text) + 210) / 0.0000001
-                    Int24Data = Convert.ToUInt32(Temp)
+                    UInt32Data = Convert.ToUInt32(Temp)
                 Catch ex As Exception
-                    Int24Data = 0
+                    UInt32Data = 0
                 End Try
-                sendRS232Data(25) = Convert.ToByte(Int24Data And &HFF)
-                sendRS232Data(26) = Convert.ToByte((Int24Data >> 8) And &HFF)
-                sendRS232Data(27) = Convert.ToByte((Int24Data >> 16) And &HFF)
-                sendRS232Data(28) = Convert.ToByte((Int24Data >> 24) And &HFF)
+                sendRS232Data(25) = Convert.ToByte(UInt32Data And &HFF)
+                sendRS232Data(26) = Convert.ToByte((UInt32Data >> 8) And &HFF)
+                sendRS232Data(27) = Convert.ToByte((UInt32Data >> 16) And &HFF)
+                sendRS232Data(28) = Convert.ToByte((UInt32Data >> 24) And &HFF)
 
                 ' =====================29~32  ====================
                 'Longitide GPS (degree)   -210 - +211.04063 
                 Try
                     Temp = (CSng(MyMonitor.txtLongitude.Text) + 210) / 0.0000001
-                    Int24Data = Convert.ToUInt32(Temp)
+                    UInt32Data = Convert.ToUInt32(Temp)
                 Catch ex As Exception
-                    Int24Data = 0
+                    UInt32Data = 0
                 End Try
-                sendRS232Data(29) = Convert.ToByte(Int24Data And &HFF)
-                sendRS232Data(30) = Convert.ToByte((Int24Data >> 8) And &HFF)
-                sendRS232Data(31) = Convert.ToByte((Int24Data >> 16) And &HFF)
-                sendRS232Data(32) = Convert.ToByte((Int24Data >> 24) And &HFF)
+                sendRS232Data(29) = Convert.ToByte(UInt32Data And &HFF)
+                sendRS232Data(30) = Convert.ToByte((UInt32Data >> 8) And &HFF)
+                sendRS232Data(31) = Convert.ToByte((UInt32Data >> 16) And &HFF)
+                sendRS232Data(32) = Convert.ToByte((UInt32Data >> 24) And &HFF)
 
 
                 ' =====================33,34  ====================
                 'Speed GPS
                 Try
                     Temp = (CSng(MyMonitor.txtSpeedGPS.Text) + 0) * 256
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(33) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(34) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(33) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(34) = Convert.ToByte((UInt16Data >> 8) And 255)
 
                 ' =====================35,36  ====================
                 'Height GPS
                 Try
                     ' Height is offset by +2500 at 0.125 per bit, so 0 m is sent as 20000.
                     Temp = (CSng(MyMonitor.txtHeightGPS.Text) + 2500) / 0.125
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(35) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(36) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(35) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(36) = Convert.ToByte((UInt16Data >> 8) And 255)
 
 
                 ' =====================37,38  ====================
                 'Engine Rated Speed   (0.125rpm/bit)  
                 Try
                     Temp = (CSng(MyMonitor.txtEngineRatedSpeed.Text) + 0) / 0.125
-                    TempLongData = Convert.ToUInt16(Temp)
+                    UInt16Data = Convert.ToUInt16(Temp)
                 Catch ex As Exception
-                    TempLongData = 0
+                    UInt16Data = 0
                 End Try
-                sendRS232Data(37) = Convert.ToByte(TempLongData And 255)
-                sendRS232Data(38) = Convert.ToByte((TempLongData >> 8) And 255)
+                sendRS232Data(37) = Convert.ToByte(UInt16Data And 255)
+                sendRS232Data(38) = Convert.ToByte((UInt16Data >> 8) And 255)
 
 
                 ' =====================39================  
@@ -479,40 +475,40 @@ HandleExitWin:
                 ' Load Boom Height      
                 'Left     LoaderBoomHeight1    0.4%/bit          '0.4% per bit in stead of 100% 250
 
-                Temp = CSng(MyMonitor.MyfuelMeterLeft.Value) * 100 / 0.4
+                Temp = MyMonitor.MyfuelMeterLeft.Value * 100 / 0.4
                 ' The meter value is scaled by 100 and then 0.4% per bit. For example, 0.5 gives
                 ' 50%, which is sent as 125.
                 sendRS232Data(40) = Convert.ToByte(Temp)
 
                 'Right    LoaderBoomHeight1    0.4%/bit
-                Temp = CSng(MyMonitor.MyfuelMeterRight.Value) * 100 / 0.4
+                Temp = MyMonitor.MyfuelMeterRight.Value * 100 / 0.4
                 sendRS232Data(41) = Convert.ToByte(Temp)
                 ' =====================42 ~ 45====================   
                 'Extra CAN DATA 0
                 Try
                     ' The extra CAN data is typed as hex text. Anything that does not parse as
                     ' base-16 is sent as four zero bytes.
-                    Int24Data = Convert.ToUInt32(MyMonitor.txtPFN_PC1.Text, 16)
+                    UInt32Data = Convert.ToUInt32(MyMonitor.txtPFN_PC1.Text, 16)
                 Catch ex As Exception
-                    Int24Data = 0
+                    UInt32Data = 0
                 End Try
-                sendRS232Data(42) = Convert.ToByte(Int24Data And &HFF)
-                sendRS232Data(43) = Convert.ToByte((Int24Data >> 8) And &HFF)
-                sendRS232Data(44) = Convert.ToByte((Int24Data >> 16) And &HFF)
-                sendRS232Data(45) = Convert.ToByte((Int24Data >> 24) And &HFF)
+                sendRS232Data(42) = Convert.ToByte(UInt32Data And &HFF)
+                sendRS232Data(43) = Convert.ToByte((UInt32Data >> 8) And &HFF)
+                sendRS232Data(44) = Convert.ToByte((UInt32Data >> 16) And &HFF)
+                sendRS232Data(45) = Convert.ToByte((UInt32Data >> 24) And &HFF)
 
                 ' =====================46 ~ 49=================== 
                 'Extra CAN DATA 1
                 Try
-                    Int24Data = Convert.ToUInt32(MyMonitor.txtPGN_PC2.Text, 16)
+                    UInt32Data = Convert.ToUInt32(MyMonitor.txtPGN_PC2.Text, 16)
                 Catch ex As Exception
-                    Int24Data = 0
+                    UInt32Data = 0
 
                 End Try
-                sendRS232Data(46) = Convert.ToByte(Int24Data And &HFF)
-                sendRS232Data(47) = Convert.ToByte((Int24Data >> 8) And &HFF)
-                sendRS232Data(48) = Convert.ToByte((Int24Data >> 16) And &HFF)
-                sendRS232Data(49) = Convert.ToByte((Int24Data >> 24) And &HFF)
+                sendRS232Data(46) = Convert.ToByte(UInt32Data And &HFF)
+                sendRS232Data(47) = Convert.ToByte((UInt32Data >> 8) And &HFF)
+                sendRS232Data(48) = Convert.ToByte((UInt32Data >> 16) And &HFF)
+                sendRS232Data(49) = Convert.ToByte((UInt32Data >> 24) And &HFF)
                 ''===================52==============
                 'EndHead register
                 sendRS232Data(51) = &HFC
@@ -522,7 +518,7 @@ HandleExitWin:
                 ' address byte, the checksum byte 50 and the 0xFC end byte 51 are left out, so any
                 ' field moved into or out of that range changes what the simulator accepts.
                 For i = 1 To 49
-                    CheckSum = CheckSum + Convert.ToInt32(sendRS232Data(i))
+                    CheckSum = CheckSum + sendRS232Data(i)
                 Next
                 CheckSum = CheckSum And &HFF
                 ' EndChecksum register
@@ -549,39 +545,39 @@ HandleExitWin:
                         'check sum was right then process data
                         CheckSum = 0
                         For i = 0 To 24
-                            CheckSum = CheckSum + Convert.ToInt32(RS232RecData(i))
+                            CheckSum = CheckSum + RS232RecData(i)
                         Next
                         CheckSum = CheckSum And &HFF
                         If CheckSum = RS232RecData(25) Then
                             'EngineTripFuel 0 ~ 3,
-                            Int24Data = RS232RecData(3)
-                            Int24Data = (Int24Data << 8) + RS232RecData(2)
-                            Int24Data = (Int24Data << 8) + RS232RecData(1)
-                            Int24Data = (Int24Data << 8) + RS232RecData(0)
-                            MyMonitor.txtEngineTripFuel.Text = Convert.ToString(Math.Round(Int24Data * 0.5, 1))
+                            UInt32Data = RS232RecData(3)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(2)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(1)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(0)
+                            MyMonitor.txtEngineTripFuel.Text = Convert.ToString(Math.Round(UInt32Data * 0.5, 1))
 
                             'EngineTotalFuelUsed 4 ~ 7
-                            Int24Data = RS232RecData(7)
-                            Int24Data = (Int24Data << 8) + RS232RecData(6)
-                            Int24Data = (Int24Data << 8) + RS232RecData(5)
-                            Int24Data = (Int24Data << 8) + RS232RecData(4)
-                            MyMonitor.txtEngineTotalFuelUsed.Text = Convert.ToString(Math.Round(Int24Data * 0.5, 1))
+                            UInt32Data = RS232RecData(7)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(6)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(5)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(4)
+                            MyMonitor.txtEngineTotalFuelUsed.Text = Convert.ToString(Math.Round(UInt32Data * 0.5, 1))
 
                             'TptalEngineHours 8 ~ 11
-                            Int24Data = RS232RecData(11)
-                            Int24Data = (Int24Data << 8) + RS232RecData(10)
-                            Int24Data = (Int24Data << 8) + RS232RecData(9)
-                            Int24Data = (Int24Data << 8) + RS232RecData(8)
+                            UInt32Data = RS232RecData(11)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(10)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(9)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(8)
                             ' Engine hours are 0.05 h per bit, so a raw value of 200 shows as 10.
-                            MyMonitor.txtTptalEngineHours.Text = Convert.ToString(Math.Round(Int24Data * 0.05, 1))
+                            MyMonitor.txtTptalEngineHours.Text = Convert.ToString(Math.Round(UInt32Data * 0.05, 1))
 
                             'TotalEngineRevolotions 12 ~ 15
-                            Int24Data = RS232RecData(15)
-                            Int24Data = (Int24Data << 8) + RS232RecData(14)
-                            Int24Data = (Int24Data << 8) + RS232RecData(13)
-                            Int24Data = (Int24Data << 8) + RS232RecData(12)
+                            UInt32Data = RS232RecData(15)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(14)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(13)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(12)
                             ' Each count is 1000 revolutions.
-                            MyMonitor.txtTotalEngineRevolotions.Text = Convert.ToString(Math.Round(Int24Data * 1000.0, 1))
+                            MyMonitor.txtTotalEngineRevolotions.Text = Convert.ToString(Math.Round(UInt32Data * 1000.0, 1))
 
                             'EngineFaultQty  16
                             If Not MyMonitor.chkDTC.Checked Then
@@ -591,20 +587,20 @@ HandleExitWin:
                             End If
 
                             'EngineTripDistance 17 ~ 20
-                            Int24Data = RS232RecData(20)
-                            Int24Data = (Int24Data << 8) + RS232RecData(19)
-                            Int24Data = (Int24Data << 8) + RS232RecData(18)
-                            Int24Data = (Int24Data << 8) + RS232RecData(17)
+                            UInt32Data = RS232RecData(20)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(19)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(18)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(17)
                             ' Distances are 0.125 per bit and always show one decimal place. For
                             ' example, a raw value of 100 shows as 12.5.
-                            MyMonitor.ledTripDistance.Value = String.Format("{0:0.0}", Math.Round(Int24Data * 0.125, 1))
+                            MyMonitor.ledTripDistance.Value = String.Format("{0:0.0}", Math.Round(UInt32Data * 0.125, 1))
 
                             'EngineTotalDistance 21 ~ 24
-                            Int24Data = RS232RecData(24)
-                            Int24Data = (Int24Data << 8) + RS232RecData(23)
-                            Int24Data = (Int24Data << 8) + RS232RecData(22)
-                            Int24Data = (Int24Data << 8) + RS232RecData(21)
-                            MyMonitor.ledTotalDistance.Value = String.Format("{0:0.0}", Math.Round(Int24Data * 0.125, 1))
+                            UInt32Data = RS232RecData(24)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(23)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(22)
+                            UInt32Data = (UInt32Data << 8) + RS232RecData(21)
+                            MyMonitor.ledTotalDistance.Value = String.Format("{0:0.0}", Math.Round(UInt32Data * 0.125, 1))
                         End If
                     End If
                 End While
