@@ -55,7 +55,6 @@ Public Class MyfuelMeter
         e.Graphics.PixelOffsetMode = Drawing2D.PixelOffsetMode.Default
         e.Graphics.DrawImage(backing_image, rGrid)
         Dim brush_red As Brush = New SolidBrush(Color.Red)
-        Dim pen_red As Pen = New Pen(Color.Red)
         Dim gpath As New Drawing2D.GraphicsPath
         Dim points As Point()
         ' The needle is two grid units wide and runs 7 to 27 units above the pivot, so it points
@@ -75,7 +74,6 @@ Public Class MyfuelMeter
         backing_image.Dispose()
         st.Dispose()
         brush_red.Dispose()
-        pen_red.Dispose()
         gpath.Dispose()
         myRegion.Dispose()
         TextBox1.Location = New Point(Me.Width / 2 - TextBox1.Width / 2, Me.Height - TextBox1.Height - (Me.Height * 0.18))

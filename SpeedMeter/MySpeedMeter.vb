@@ -54,15 +54,8 @@ Public Class MySpeedMeter
 
         e.Graphics.DrawImage(img, rc)
 
-        Dim blue_brush As Brush = New SolidBrush(Color.Red)
+        Dim red_brush As Brush = New SolidBrush(Color.Red)
         Dim pointer_path As New GraphicsPath
-        Dim pointer_pts(4) As Point
-        pointer_pts(0) = New Point(-52, -2670)
-
-        pointer_pts(1) = New Point(-100, -670)
-        pointer_pts(2) = New Point(100, -670)
-        pointer_pts(3) = New Point(52, -2670)
-        pointer_pts(4) = New Point(-52, -2670)
         pointer_path.StartFigure()
         pointer_path.AddRectangle(New Rectangle(-100, -2300, 200, 1450))
         pointer_path.CloseFigure()
@@ -76,11 +69,11 @@ Public Class MySpeedMeter
         e.Graphics.DrawLine(p, New Point(0, 0), New Point(0, 20))
         ' Value 0 gives -120 degrees, 125 straight up, 250 gives +120.
         e.Graphics.RotateTransform((Me.private_value - 125) * 120 / 125)
-        e.Graphics.FillRegion(blue_brush, pointer_region)
+        e.Graphics.FillRegion(red_brush, pointer_region)
         e.Graphics.EndContainer(gstate)
         img.Dispose()
         myStream.Dispose()
-        blue_brush.Dispose()
+        red_brush.Dispose()
         pointer_path.Dispose()
         pointer_region.Dispose()
         p.Dispose()
